@@ -148,8 +148,8 @@ Public Class Werte
 
     ' kopiert die Inhalte zum löschen
     Public Sub Lösch_Linien_kopieren()
-        LinieK1_lösch = LinieK1
-        LinieK2_lösch = LinieK2
+        LinieK1_lösch = LinieK1.Clone()
+        LinieK2_lösch = LinieK2.Clone()
     End Sub
 
     ' schiebt die Linien um 1 Pixel nach rechts

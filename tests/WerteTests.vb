@@ -39,4 +39,19 @@ Public Class WerteTests
         Assert.Equal(New PointF(259, 2258), w.LinieK2(259))
     End Sub
 
+    <Fact>
+    Public Sub LöschKopieBehältDieAlteLinie()
+        Dim w As New Werte()
+        w.LinieK1(0).Y = 5
+        w.LinieK2(0).Y = 7
+        w.Lösch_Linien_kopieren()
+        w.Linien_schieben()
+        w.LinieK1(0).Y = 9
+        w.LinieK2(0).Y = 11
+        Assert.Equal(5.0F, w.LinieK1_lösch(0).Y)
+        Assert.Equal(0.0F, w.LinieK1_lösch(1).Y)
+        Assert.Equal(7.0F, w.LinieK2_lösch(0).Y)
+        Assert.Equal(0.0F, w.LinieK2_lösch(1).Y)
+    End Sub
+
 End Class
