@@ -20,11 +20,11 @@ Public Class Werte
     Private K2_ac_dc As String
 
     ' Punkte für die Linien vom DMM
-    Public LinieK1(259) As PointF
-    Public LinieK2(259) As PointF
+    Public LinieK1(anz_punkte) As PointF
+    Public LinieK2(anz_punkte) As PointF
     ' mögliche Punkte zum Löschen der LinienK1/K2
-    Public LinieK1_lösch(259) As PointF
-    Public LinieK2_lösch(259) As PointF
+    Public LinieK1_lösch(anz_punkte) As PointF
+    Public LinieK2_lösch(anz_punkte) As PointF
 
     Public Loch(28) As Point
 
