@@ -1,4 +1,3 @@
-Imports System.Drawing.Drawing2D
 ''' <summary>
 ''' Holds the current readings, display texts and point lists of both channels.
 ''' </summary>
